@@ -73,7 +73,7 @@ Public Class Form1
         ' Only the length is checked, so the loop ends once enough characters arrive. The busy
         ' loop blocks the UI thread meanwhile.
         While Resp.Length < TextBox2.Text.Length
-            Resp = Resp & SerialPort1.ReadExisting()
+            If SerialPort1.BytesToRead > 0 Then Resp = Resp & SerialPort1.ReadExisting()
             tickEnd = Int(DateTime.Now.Ticks / 10000000)
             If (tickEnd - tickBegin) > TrackBarTimeout.Value Then
                 'End on record timeout
@@ -125,7 +125,7 @@ Public Class Form1
         SerialPort1.Write(Me.TextBox1.Text)
         ' Whatever arrives within this fixed wait becomes the expected reply.
         System.Threading.Thread.Sleep(2000)
-        Resp = SerialPort1.ReadExisting()
+        Resp = If(SerialPort1.BytesToRead > 0, SerialPort1.ReadExisting(), "")
         Me.TextBox2.Text = Resp
         SerialPort1.Close()
         LabelWait.Visible = False
