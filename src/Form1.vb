@@ -38,7 +38,13 @@ Public Class Form1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If SerialPort1.IsOpen = False Then
             SerialPort1.PortName = ComboBox1.SelectedItem
-            SerialPort1.Open()
+            Try
+                SerialPort1.Open()
+            Catch ex As Exception
+                ' An absent or busy port: report it and stay stopped.
+                MessageBox.Show(SerialPort1.PortName & ": " & ex.Message)
+                Exit Sub
+            End Try
             Button1.Text = "Stop"
             ButtonGet.Enabled = False
             Cnt = 0
@@ -121,7 +127,13 @@ Public Class Form1
         ' This lets the Wait label paint before the blocking sleep.
         System.Windows.Forms.Application.DoEvents()
         SerialPort1.PortName = ComboBox1.SelectedItem
-        SerialPort1.Open()
+        Try
+            SerialPort1.Open()
+        Catch ex As Exception
+            LabelWait.Visible = False
+            MessageBox.Show(SerialPort1.PortName & ": " & ex.Message)
+            Exit Sub
+        End Try
         SerialPort1.Write(Me.TextBox1.Text)
         ' Whatever arrives within this fixed wait becomes the expected reply.
         System.Threading.Thread.Sleep(2000)

@@ -38,6 +38,24 @@ Public Class Form1Tests
         Assert.False(f.ButtonGet.Enabled)
     End Sub
 
+    ' Clicks the button on COM2, where no port is, and closes the message box that it shows.
+    Private Function ReportsAbsentPort(ByVal button As Button) As Boolean
+        Dim shown = False
+        f.ComboBox1.SelectedIndex = 1
+        Using t As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each g In Application.OpenForms.Cast(Of Form)().Where(Function(o) o IsNot f).ToArray()
+                                       shown = True
+                                       g.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            button.PerformClick()
+        End Using
+        f.ComboBox1.SelectedIndex = 0
+        Return shown
+    End Function
+
     Private Sub AssertStopped()
         Assert.False(f.SerialPort1.IsOpen)
         Assert.Equal("Start", f.Button1.Text)
@@ -95,10 +113,15 @@ Public Class Form1Tests
             Assert.Equal(cases(i + 1), f.TextBox2.Text)
         Next
         Assert.False(f.LabelWait.Visible)
+        Assert.True(ReportsAbsentPort(f.ButtonGet))
+        Assert.False(f.LabelWait.Visible)
+        Assert.Equal("", f.TextBox2.Text)
     End Sub
 
     <Fact>
     Public Sub LoopCountsGoodReplies()
+        Assert.True(ReportsAbsentPort(f.Button1))
+        AssertStopped()
         StartLoop(":Sd -10*30:15#", "1")
         Assert.True(Until(Function() Val(f.LabelCnt.Text) > 1, 5))
         Assert.True(f.LabelOk.Visible)
