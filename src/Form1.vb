@@ -75,14 +75,14 @@ Public Class Form1
         SerialPort1.Write(TextBox1.Text)
         ' Ticks are 100 ns, so this is whole seconds. The timeout therefore has one-second
         ' resolution: with a timeout of 3, the loop ends after more than 3 and under 5 seconds.
-        tickBegin = Int(DateTime.Now.Ticks / 10000000)
+        tickBegin = Int(DateTime.Now.Ticks / TimeSpan.TicksPerSecond)
         ' Only the length is checked, so the loop ends once enough characters arrive. The busy
         ' loop blocks the UI thread meanwhile.
         While Resp.Length < TextBox2.Text.Length
             If SerialPort1.BytesToRead > 0 Then Resp = Resp & SerialPort1.ReadExisting()
-            tickEnd = Int(DateTime.Now.Ticks / 10000000)
+            tickEnd = Int(DateTime.Now.Ticks / TimeSpan.TicksPerSecond)
             If (tickEnd - tickBegin) > TrackBarTimeout.Value Then
-                'End on record timeout
+                'End on receive timeout
                 LabelRecTimeout.Visible = True
                 ' The port is open, so this runs the stop branch, which closes the port. The Exit
                 ' Sub keeps the code from touching the closed port.
